@@ -21,6 +21,14 @@ Public Class FormQuaderno
         DisegnaFoglioRighe()
     End Sub
 
+    Private Sub FormQuaderno_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Unsaved text waits for the answer to the save question; the close that Application.Exit
+        ' then causes goes through.
+        If DatiSalvati OrElse e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
+        e.Cancel = True
+        MostraMessaggiSalvataggio("Esci")
+    End Sub
+
     Private Sub FormQuaderno_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         DisegnaFoglioRighe()
     End Sub
