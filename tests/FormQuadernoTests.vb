@@ -59,6 +59,16 @@ Public Class FormQuadernoTests
         Return coda
     End Function
 
+    ''' <summary>
+    ''' Clicks a button or menu item while the dialogs it opens are answered, and checks that each
+    ''' of them opened.
+    ''' </summary>
+    Private Sub Clicca(elemento As Object, ParamArray risposte As Action(Of Form)())
+        Dim coda = Rispondi(risposte)
+        elemento.PerformClick()
+        Assert.Empty(coda)
+    End Sub
+
     Private Function Premi(testo As String) As Action(Of Form)
         Return Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = testo).PerformClick()
     End Function
@@ -100,9 +110,7 @@ Public Class FormQuadernoTests
         Using form = ApriQuaderno()
             Testo(form).SelectedText = "Ciao"
             Assert.Equal("Ecolier_court", Testo(form).Font.FontFamily.Name)
-            Dim risposte = Rispondi(Premi("No"))
-            form.NuovoToolStripMenuItem.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.NuovoToolStripMenuItem, Premi("No"))
             Assert.Equal("", Testo(form).Text)
         End Using
     End Sub
@@ -142,9 +150,7 @@ Public Class FormQuadernoTests
             Assert.False(Impostazioni.EvidenziaSpazioScrittura)
             Assert.Equal(Impostazioni.ColoreFoglio.ToArgb(), Foglio(form).GetPixel(5, 44).ToArgb())
             form.CheckBoxSelezionaArea.Checked = True
-            Dim risposte = Rispondi(ScegliColore(Color.Red))
-            form.ButtonColoreSpazioScrittura.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.ButtonColoreSpazioScrittura, ScegliColore(Color.Red))
             Assert.Equal(Color.Red, form.ButtonColoreSpazioScrittura.BackColor)
             Assert.Equal(Color.Red, Impostazioni.ColoreSpazioScrittura)
             Assert.Equal(Color.Red.ToArgb(), Foglio(form).GetPixel(5, 44).ToArgb())
@@ -156,9 +162,7 @@ Public Class FormQuadernoTests
         Using form = ApriQuaderno()
             Testo(form).Text = "Ciao"
             Testo(form).SelectAll()
-            Dim risposte = Rispondi(ScegliColore(Color.Blue))
-            form.ButtonColorCattaeri.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.ButtonColorCattaeri, ScegliColore(Color.Blue))
             Assert.Equal(Color.Blue.ToArgb(), Testo(form).SelectionColor.ToArgb())
             form.ButtonAllineaCentro.PerformClick()
             Assert.Equal(HorizontalAlignment.Center, Testo(form).SelectionAlignment)
@@ -172,9 +176,7 @@ Public Class FormQuadernoTests
         Dim percorso = Path.Combine(Cartella, "compito.rtf")
         Using form = ApriQuaderno()
             Testo(form).SelectedText = "uno"
-            Dim risposte = Rispondi(ScegliFile(percorso))
-            form.SalvaConNomeToolStripMenuItem.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.SalvaConNomeToolStripMenuItem, ScegliFile(percorso))
             Assert.Contains("uno", File.ReadAllText(percorso))
 
             Testo(form).SelectedText = " due"
@@ -184,9 +186,7 @@ Public Class FormQuadernoTests
             form.NuovoToolStripMenuItem.PerformClick()
             Assert.Equal("", Testo(form).Text)
 
-            risposte = Rispondi(ScegliFile(percorso))
-            form.ApriToolStripMenuItem.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.ApriToolStripMenuItem, ScegliFile(percorso))
             Assert.Equal("uno due", Testo(form).Text.TrimEnd())
         End Using
     End Sub
@@ -196,21 +196,15 @@ Public Class FormQuadernoTests
         Dim percorso = Path.Combine(Cartella, "tre.rtf")
         Using form = ApriQuaderno()
             Testo(form).SelectedText = "tre"
-            Dim risposte = Rispondi(Premi("Cancel"))
-            form.NuovoToolStripMenuItem.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.NuovoToolStripMenuItem, Premi("Cancel"))
             Assert.Equal("tre", Testo(form).Text)
 
             ' Yes on a document without a name asks where to save it, then goes on to open a file.
-            risposte = Rispondi(Premi("Yes"), ScegliFile(percorso), ScegliFile(percorso))
-            form.ApriToolStripMenuItem.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.ApriToolStripMenuItem, Premi("Yes"), ScegliFile(percorso), ScegliFile(percorso))
             Assert.Contains("tre", File.ReadAllText(percorso))
 
             Testo(form).SelectedText = "quattro"
-            risposte = Rispondi(Premi("No"))
-            form.NuovoToolStripMenuItem.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.NuovoToolStripMenuItem, Premi("No"))
             Assert.Equal("", Testo(form).Text)
             Assert.DoesNotContain("quattro", File.ReadAllText(percorso))
         End Using
@@ -220,12 +214,10 @@ Public Class FormQuadernoTests
     Public Sub InformazioniMostraTitolo()
         Using form = ApriQuaderno()
             Dim titolo As String = Nothing
-            Dim risposte = Rispondi(Sub(f)
-                                        titolo = CType(f, FormInformazioni).LabelTitolo.Text
-                                        Premi("OK")(f)
-                                    End Sub)
-            form.AboutToolStripMenuItem.PerformClick()
-            Assert.Empty(risposte)
+            Clicca(form.AboutToolStripMenuItem, Sub(f)
+                                                    titolo = CType(f, FormInformazioni).LabelTitolo.Text
+                                                    Premi("OK")(f)
+                                                End Sub)
             Assert.False(String.IsNullOrEmpty(titolo))
         End Using
     End Sub
