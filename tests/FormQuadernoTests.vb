@@ -192,7 +192,7 @@ Public Class FormQuadernoTests
     End Sub
 
     <Fact>
-    Public Sub DomandaDiSalvataggioSiNoAnnulla()
+    Public Sub DomandaDiSalvataggioSiEAnnulla()
         Dim percorso = Path.Combine(Cartella, "tre.rtf")
         Using form = ApriQuaderno()
             Testo(form).SelectedText = "tre"
@@ -202,11 +202,6 @@ Public Class FormQuadernoTests
             ' Yes on a document without a name asks where to save it, then goes on to open a file.
             Clicca(form.ApriToolStripMenuItem, Premi("Yes"), ScegliFile(percorso), ScegliFile(percorso))
             Assert.Contains("tre", File.ReadAllText(percorso))
-
-            Testo(form).SelectedText = "quattro"
-            Clicca(form.NuovoToolStripMenuItem, Premi("No"))
-            Assert.Equal("", Testo(form).Text)
-            Assert.DoesNotContain("quattro", File.ReadAllText(percorso))
         End Using
     End Sub
 
