@@ -72,12 +72,14 @@ Public Class FormQuaderno
         RTB_Trasparente.Font = CaricaCorsivo(My.Settings.DimensioneFont, FontStyle.Regular)
 
         ' The font is reapplied to all existing text so that it matches the new line spacing. The
-        ' caret is left at the start of the text.
+        ' caret and selection are put back afterwards.
+        Dim inizio As Integer = RTB_Trasparente.SelectionStart
+        Dim lunghezza As Integer = RTB_Trasparente.SelectionLength
         RTB_Trasparente.SelectionStart = 0
         RTB_Trasparente.SelectionLength = RTB_Trasparente.Text.Length
 
         RTB_Trasparente.SelectionFont = CaricaCorsivo(My.Settings.DimensioneFont, FontStyle.Regular)
-        RTB_Trasparente.SelectionLength = 0
+        RTB_Trasparente.Select(inizio, lunghezza)
 
         Dim immCanc As Integer = PanelImmagine.Width
         Dim immAltC As Integer = PanelImmagine.Height
@@ -112,7 +114,10 @@ Public Class FormQuaderno
                 y += intervalloMaggiore
 
             Loop While y <= immAltC
+            pen.Dispose()
+            brush.Dispose()
         End Using
+        If PanelImmagine.BackgroundImage IsNot Nothing Then PanelImmagine.BackgroundImage.Dispose()
         PanelImmagine.BackgroundImage = immagine
         ' Until the first drawing completes, CheckedChanged is ignored, because ImpostaControlli
         ' sets the checkbox during Load, before the sheet exists.
@@ -333,11 +338,10 @@ Public Class FormQuaderno
 
     Private Sub ButtonColorCattaeri_Click(sender As Object, e As EventArgs) Handles ButtonColorCattaeri.Click
         Dim cattaeri As New ColorDialog
-        ' Presetting the current colour means a cancelled dialog returns that same colour, so the
-        ' assignment below changes nothing.
         cattaeri.Color = RTB_Trasparente.SelectionColor
-        cattaeri.ShowDialog()
-        RTB_Trasparente.SelectionColor = cattaeri.Color
+        If cattaeri.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+            RTB_Trasparente.SelectionColor = cattaeri.Color
+        End If
         ' Focus goes back to the text so the selection stays visible and typing can continue.
         RTB_Trasparente.Focus()
     End Sub
