@@ -336,17 +336,17 @@ Public Class FormQuaderno
     End Sub
 
 
-    Private Sub ButtonColorCattaeri_Click(sender As Object, e As EventArgs) Handles ButtonColorCattaeri.Click
-        Dim cattaeri As New ColorDialog
-        cattaeri.Color = RTB_Trasparente.SelectionColor
-        If cattaeri.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
-            RTB_Trasparente.SelectionColor = cattaeri.Color
+    Private Sub ButtonColoreCaratteri_Click(sender As Object, e As EventArgs) Handles ButtonColoreCaratteri.Click
+        Dim coloreCaratteri As New ColorDialog
+        coloreCaratteri.Color = RTB_Trasparente.SelectionColor
+        If coloreCaratteri.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+            RTB_Trasparente.SelectionColor = coloreCaratteri.Color
         End If
         ' Focus goes back to the text so the selection stays visible and typing can continue.
         RTB_Trasparente.Focus()
     End Sub
 
-    Private Sub ButtonAllineaSinstra_Click(sender As Object, e As EventArgs) Handles ButtonAllineaSinstra.Click
+    Private Sub ButtonAllineaSinistra_Click(sender As Object, e As EventArgs) Handles ButtonAllineaSinistra.Click
         RTB_Trasparente.SelectionAlignment = HorizontalAlignment.Left
     End Sub
 

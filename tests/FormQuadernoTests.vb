@@ -162,18 +162,18 @@ Public Class FormQuadernoTests
         Using form = ApriQuaderno()
             Testo(form).Text = "Ciao"
             Testo(form).SelectAll()
-            Clicca(form.ButtonColorCattaeri, ScegliColore(Color.Blue))
+            Clicca(form.ButtonColoreCaratteri, ScegliColore(Color.Blue))
             Assert.Equal(Color.Blue.ToArgb(), Testo(form).SelectionColor.ToArgb())
             ' Cancel leaves a selection in two colours as it is.
             Testo(form).Select(2, 2)
             Testo(form).SelectionColor = Color.Red
             Testo(form).SelectAll()
-            Clicca(form.ButtonColorCattaeri, Premi("Cancel"))
+            Clicca(form.ButtonColoreCaratteri, Premi("Cancel"))
             Testo(form).Select(2, 2)
             Assert.Equal(Color.Red.ToArgb(), Testo(form).SelectionColor.ToArgb())
             form.ButtonAllineaCentro.PerformClick()
             Assert.Equal(HorizontalAlignment.Center, Testo(form).SelectionAlignment)
-            form.ButtonAllineaSinstra.PerformClick()
+            form.ButtonAllineaSinistra.PerformClick()
             Assert.Equal(HorizontalAlignment.Left, Testo(form).SelectionAlignment)
         End Using
     End Sub
