@@ -14,7 +14,7 @@ Public Class FormQuaderno
     Dim attivo As Boolean = False
 
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormQuaderno_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.DoubleBuffered = True
         ImpostaControlli()
         CreaFoglioRighe()
@@ -146,7 +146,7 @@ Public Class FormQuaderno
                 intervalloMinore = 23
                 intervalloMaggiore = 38
             ' Any size outside the table is reset to 24 and saved. This table, ImpostaControlli
-            ' and TrackBar1_Scroll must list the same six sizes.
+            ' and TrackBarDimensioneFont_Scroll must list the same six sizes.
             Case Else
                 intervalloMinore = 9
                 intervalloMaggiore = 16
@@ -154,7 +154,7 @@ Public Class FormQuaderno
         End Select
     End Sub
 
-    Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBarDimensioneFont.Scroll
+    Private Sub TrackBarDimensioneFont_Scroll(sender As Object, e As EventArgs) Handles TrackBarDimensioneFont.Scroll
 
         Select Case TrackBarDimensioneFont.Value
             Case 1
