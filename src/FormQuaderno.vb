@@ -81,19 +81,19 @@ Public Class FormQuaderno
         RTB_Trasparente.SelectionFont = CaricaCorsivo(My.Settings.DimensioneFont, FontStyle.Regular)
         RTB_Trasparente.Select(inizio, lunghezza)
 
-        Dim immCanc As Integer = PanelImmagine.Width
-        Dim immAltC As Integer = PanelImmagine.Height
+        Dim larghezzaImmagine As Integer = PanelImmagine.Width
+        Dim altezzaImmagine As Integer = PanelImmagine.Height
         ' Bitmap cannot be created with a zero or negative size, which the panel reaches when the
         ' window is minimised.
-        If immCanc <= 0 OrElse immAltC <= 0 Then Exit Sub
-        Dim immagine As New Bitmap(immCanc, immAltC)
+        If larghezzaImmagine <= 0 OrElse altezzaImmagine <= 0 Then Exit Sub
+        Dim immagine As New Bitmap(larghezzaImmagine, altezzaImmagine)
         Using g As Graphics = Graphics.FromImage(immagine)
 
             g.Clear(My.Settings.ColoreFoglio)
-            Dim pen As Pen = New Pen(My.Settings.ColorePenna, CType(My.Settings.SpessorePenna, Single))
+            Dim pen As Pen = New Pen(My.Settings.ColorePenna, My.Settings.SpessorePenna)
             Dim brush As SolidBrush = New SolidBrush(My.Settings.ColoreSpazioScrittura)
             Dim x As Integer = 0, y As Integer = Partenza
-            Dim w As Integer = immCanc
+            Dim w As Integer = larghezzaImmagine
 
             ' Each pass draws three lines: the top rule, the band start after intervalloMaggiore,
             ' and the band end after intervalloMinore. At size 24 the first pass draws at y 23, 39
@@ -105,7 +105,7 @@ Public Class FormQuaderno
                 ' The band is filled before its two lines are drawn, so the lines stay visible on
                 ' top of the fill.
                 If My.Settings.EvidenziaSpazioScrittura Then
-                    g.FillRectangle(brush, New Rectangle(x, y, immCanc, intervalloMinore))
+                    g.FillRectangle(brush, New Rectangle(x, y, larghezzaImmagine, intervalloMinore))
                 End If
 
                 g.DrawLine(pen, x, y, w, y)
@@ -113,7 +113,7 @@ Public Class FormQuaderno
                 g.DrawLine(pen, x, y, w, y)
                 y += intervalloMaggiore
 
-            Loop While y <= immAltC
+            Loop While y <= altezzaImmagine
             pen.Dispose()
             brush.Dispose()
         End Using
